@@ -20,6 +20,8 @@ Module Module1
     Public Sub main()
         Dim MyForm As New Form1
         MyForm.Show()
+        ShowForm(MyForm)
+        Application.Run(MyForm)
     End Sub
 
     ''' <summary>

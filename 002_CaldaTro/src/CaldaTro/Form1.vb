@@ -1,0 +1,27 @@
+Namespace CaldaTro
+''' <summary>
+''' Picks a colour by red, green and blue and gives it to the faces or bodies the user then picks.
+''' </summary>
+Public Class Form1
+
+    Private Sub ButtonFaces_Click(sender As Object, e As EventArgs) Handles ButtonFaces.Click
+        Dim colorIndex As Integer = PaletteIndex()
+        If colorIndex <> -1 Then AttachColorFace(colorIndex)
+    End Sub
+
+    Private Sub ButtonBodies_Click(sender As Object, e As EventArgs) Handles ButtonBodies.Click
+        Dim colorIndex As Integer = PaletteIndex()
+        If colorIndex <> -1 Then AttachColorBody(colorIndex)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the chosen colour in rgb_color and returns its palette index; -1, after a message,
+    ''' when the palette does not hold it.
+    ''' </summary>
+    Private Function PaletteIndex() As Integer
+        rgb_color = {CInt(NumericRed.Value), CInt(NumericGreen.Value), CInt(NumericBlue.Value)}
+        PaletteIndex = GetColorIndex(rgb_color(0), rgb_color(1), rgb_color(2))
+        If PaletteIndex = -1 Then MessageBox.Show("Die Farbe ist nicht in der Palette.")
+    End Function
+End Class
+End Namespace
