@@ -1,5 +1,3 @@
-Imports InstallTool
-
 <Collection("InstallTool")>
 Public Class Form1Tests
     <Fact>

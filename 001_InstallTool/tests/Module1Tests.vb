@@ -1,5 +1,3 @@
-Imports InstallTool
-
 ''' <summary>
 ''' Runs under MONO_IOMAP=all with MONO_REGISTRY_PATH at stubs/registry (the README's test command):
 ''' paths are handed over in Windows form, as the path box holds them.

@@ -1,5 +1,3 @@
-Imports CaldaTro
-
 Public Class Module1Tests
     Public Sub New()
         OpenPart()

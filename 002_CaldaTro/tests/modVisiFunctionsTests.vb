@@ -1,5 +1,3 @@
-Imports CaldaTro
-
 Public Class modVisiFunctionsTests
     Public Sub New()
         OpenPart()
