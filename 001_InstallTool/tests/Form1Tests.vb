@@ -1,8 +1,12 @@
 <Collection("InstallTool")>
 Public Class Form1Tests
+    Private Shared Sub WriteInstallIni()
+        File.WriteAllLines(Path.Combine(InstallTool.My.Application.Info.DirectoryPath, "install.ini"), {"InstallPath=""CaldaTro""", "InstallName=""CaldaTro"""})
+    End Sub
+
     <Fact>
     Public Sub StartShowsTheInstallNameFromInstallIni()
-        File.WriteAllLines(Path.Combine(InstallTool.My.Application.Info.DirectoryPath, "install.ini"), {"InstallPath=""CaldaTro""", "InstallName=""CaldaTro"""})
+        WriteInstallIni()
         Using form As New Form1
             form.Show()
             Assert.Equal("C:\VISI2016R1\CaldaTro", form.TextBox1.Text)
@@ -11,7 +15,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ExitClosesTheWindow()
-        File.WriteAllLines(Path.Combine(InstallTool.My.Application.Info.DirectoryPath, "install.ini"), {"InstallPath=""CaldaTro""", "InstallName=""CaldaTro"""})
+        WriteInstallIni()
         Dim form As New Form1
         form.Show()
         form.Button2.PerformClick()

@@ -102,7 +102,7 @@ Public Class VISIMatrix
 
     ''' <summary>Turns by Angle radians counterclockwise about Axis through Point.</summary>
     Public Sub SetRotate(ByVal Axis As VISIVector, ByVal Point As VISIPoint, ByVal Angle As Double)
-        Dim k = Unit({Axis.CX, Axis.CY, Axis.CZ})
+        Dim k = Unit(Components(Axis))
         Dim c = Math.Cos(Angle), s = Math.Sin(Angle)
         R = {{c + k(0) * k(0) * (1 - c), k(0) * k(1) * (1 - c) - k(2) * s, k(0) * k(2) * (1 - c) + k(1) * s},
              {k(1) * k(0) * (1 - c) + k(2) * s, c + k(1) * k(1) * (1 - c), k(1) * k(2) * (1 - c) - k(0) * s},
@@ -112,7 +112,7 @@ Public Class VISIMatrix
     End Sub
 
     Public Sub TransformVector(ByVal Vector As VISIVector)
-        Dim v = Apply({Vector.CX, Vector.CY, Vector.CZ}, 0)
+        Dim v = Apply(Components(Vector), 0)
         Vector.CX = v(0) : Vector.CY = v(1) : Vector.CZ = v(2)
     End Sub
 
@@ -132,24 +132,24 @@ Public Class VISIWorkPlane
     Private Axes()() As Double = {New Double() {1, 0, 0}, New Double() {0, 1, 0}, New Double() {0, 0, 1}}
 
     Public Sub CreateFromZAxis(ByVal Origin As VISIPoint, ByVal ZAxis As VISIVector)
-        Dim z = Unit({ZAxis.CX, ZAxis.CY, ZAxis.CZ})
-        Dim helper = If(Math.Abs(z(0)) < 0.9, New Double() {1, 0, 0}, New Double() {0, 1, 0})
-        Dim x = Unit(Minus(helper, Times(Dot(helper, z), z)))
+        Dim z = Unit(Components(ZAxis))
+        Dim x = Perpendicular(z)
         Me.Origin = Coords(Origin)
         Axes = {x, Cross(z, x), z}
     End Sub
 
     ''' <summary>ToPlane takes world coordinates into the workplane, ToWorld takes them back.</summary>
     Public Sub WorkPlaneWorld(ByVal ToPlane As VISIMatrix, ByVal ToWorld As VISIMatrix)
-        Dim back(2, 2) As Double
+        Dim back(2, 2), there(2, 2) As Double
         For i = 0 To 2
             For j = 0 To 2
                 back(i, j) = Axes(j)(i)
+                there(i, j) = Axes(i)(j)
             Next
         Next
         ToWorld.R = back
         ToWorld.T = Origin
-        ToPlane.R = New Double(,) {{Axes(0)(0), Axes(0)(1), Axes(0)(2)}, {Axes(1)(0), Axes(1)(1), Axes(1)(2)}, {Axes(2)(0), Axes(2)(1), Axes(2)(2)}}
+        ToPlane.R = there
         ToPlane.T = Times(-1, ToPlane.Apply(Origin, 0))
     End Sub
 End Class
@@ -285,9 +285,8 @@ Public Class VISIGeo
                 points.Add(Coords(d.StartPoint))
                 points.Add(Coords(d.EndPoint))
             Case 4, 5
-                Dim center = Coords(d.Center), axis = Unit({d.Normal.CX, d.Normal.CY, d.Normal.CZ})
-                Dim start = If(Element.Type = 5, Minus(Coords(d.StartPoint), center),
-                    Times(d.Radius, Unit(Cross(axis, If(Math.Abs(axis(0)) < 0.9, New Double() {1, 0, 0}, New Double() {0, 1, 0})))))
+                Dim center = Coords(d.Center), axis = Unit(Components(CType(d.Normal, VISIVector)))
+                Dim start = If(Element.Type = 5, Minus(Coords(d.StartPoint), center), Times(d.Radius, Perpendicular(axis)))
                 Dim sweep = 2 * Math.PI
                 If Element.Type = 5 Then
                     Dim e = Minus(Coords(d.EndPoint), center)
@@ -327,6 +326,10 @@ Friend Module VectorMath
         Return {Point.X, Point.Y, Point.Z}
     End Function
 
+    Friend Function Components(ByVal Vector As VISIVector) As Double()
+        Return {Vector.CX, Vector.CY, Vector.CZ}
+    End Function
+
     Friend Function ToPoint(ByVal p() As Double) As VISIPoint
         Return Pt(p(0), p(1), p(2))
     End Function
@@ -357,5 +360,11 @@ Friend Module VectorMath
 
     Friend Function Unit(ByVal a() As Double) As Double()
         Return Times(1 / Norm(a), a)
+    End Function
+
+    ''' <summary>A unit vector square to the unit vector z.</summary>
+    Friend Function Perpendicular(ByVal z() As Double) As Double()
+        Dim helper = If(Math.Abs(z(0)) < 0.9, New Double() {1, 0, 0}, New Double() {0, 1, 0})
+        Return Unit(Minus(helper, Times(Dot(helper, z), z)))
     End Function
 End Module
