@@ -11,6 +11,8 @@ Public Class Module1Tests
         start.RedirectStandardError = True
         Using app = Process.Start(start)
             Dim raised = app.StandardError.ReadLine()
+            ' Mono's X11 driver now and then warns of the X locale before the window is raised.
+            If raised = "Could not set X locale modifiers" Then raised = app.StandardError.ReadLine()
             Dim open = Not app.WaitForExit(2000)
             If open Then app.Kill()
             Assert.StartsWith("user32 stand-in: SetWindowPos(", raised)

@@ -15,11 +15,12 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Keeps the chosen colour in rgb_color and returns its palette index; -1, after a message,
-    ''' when the palette does not hold it.
+    ''' Keeps the colour the boxes show in rgb_color and returns its palette index; -1, after a
+    ''' message, when the palette does not hold it. Mono's boxes may not yet have taken a typed
+    ''' digit into Value, so each channel is read from its text.
     ''' </summary>
     Private Function PaletteIndex() As Integer
-        rgb_color = {CInt(NumericRed.Value), CInt(NumericGreen.Value), CInt(NumericBlue.Value)}
+        rgb_color = {CInt(Val(NumericRed.Text)), CInt(Val(NumericGreen.Text)), CInt(Val(NumericBlue.Text))}
         PaletteIndex = GetColorIndex(rgb_color(0), rgb_color(1), rgb_color(2))
         If PaletteIndex = -1 Then MessageBox.Show("Die Farbe ist nicht in der Palette.")
     End Function
