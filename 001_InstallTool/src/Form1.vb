@@ -42,9 +42,15 @@ Public Class Form1
         End If
 
 
-        ' Reached only when both copies succeeded. The results of these two calls are not checked.
-        RunRegAsm(Install_Path)
-        CreateMenu(Install_Path)
+        ' Reached only when both copies succeeded. A registration or menu that fails ends the install.
+        If (RunRegAsm(Install_Path) = False) Then
+            MessageBox.Show(String.Format(My.Resources.LangResource.RegAsmNoRead, Install_Path & "Regasm.exe"))
+            Exit Sub
+        End If
+        If (CreateMenu(Install_Path) = False) Then
+            MessageBox.Show(String.Format(My.Resources.LangResource.FailCopy, "menu.ini", Install_Path))
+            Exit Sub
+        End If
 
         MessageBox.Show(My.Resources.LangResource.InstallSuccess)
     End Sub

@@ -9,9 +9,9 @@ Module Module1
         ' Reads the 32-bit registry view of HKLM, whatever the bitness of the process.
         Using ndpKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32).OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full\")
             Dim releaseKey As Integer = CInt(ndpKey.GetValue("Release"))
-            ' Only a Release value above 378389 passes. A missing value converts to 0 and fails
-            ' the check.
-            If (releaseKey > 378389) Then
+            ' A Release value of 378389 (.NET 4.5) or above passes. A missing value converts to 0
+            ' and fails the check.
+            If (releaseKey >= 378389) Then
                 Return True
             Else
                 MessageBox.Show(My.Resources.LangResource.DotNet45Missing)
@@ -23,8 +23,9 @@ Module Module1
     ''' Runs batchfile to register controls for Solid Edge
     ''' </summary>
     ''' <param name="InstallPath">Path of the batchdile to be executed</param>
+    ''' <returns>True when the batch file ran and exited with 0; False when it could not be started (the elevation was declined) or failed</returns>
     ''' <remarks></remarks>
-    Public Sub RunRegAsm(ByVal InstallPath As String)
+    Public Function RunRegAsm(ByVal InstallPath As String) As Boolean
         Dim regAsmPath As String
         Dim StartInfo As New ProcessStartInfo
         Dim Proc As New Process
@@ -37,10 +38,15 @@ Module Module1
             .Verb = "runas"
             .Arguments = ("> install.log")
         End With
-        ' Returns without waiting for the batch file to finish.
-        Proc = Process.Start(StartInfo)
-
-    End Sub
+        ' Waits for the batch file to finish.
+        Try
+            Proc = Process.Start(StartInfo)
+        Catch ex As System.ComponentModel.Win32Exception
+            Return False
+        End Try
+        Proc.WaitForExit()
+        Return Proc.ExitCode = 0
+    End Function
     ''' <summary>
     ''' Finds the newest version of Regasm inside the Windows folder
     ''' </summary>
@@ -216,8 +222,14 @@ Module Module1
         ' menu.ini is read as UTF-8, but AddMenu writes with Encoding.Default. Non-ASCII text is
         ' therefore re-encoded to the system code page.
         Dim Menu() As String = File.ReadAllLines(MenuPath, System.Text.Encoding.UTF8)
-        LookForMenu(InstallFolderVISI, MenuList)
+        ' A search that reaches a protected folder, as below a drive root, fails the menu.
+        Try
+            LookForMenu(InstallFolderVISI, MenuList)
+        Catch ex As UnauthorizedAccessException
+            Return False
+        End Try
         AddMenu(MenuList, Menu)
+        Return True
     End Function
     ''' <summary>
     ''' Look for all .mnu-files inside the visi-folder
@@ -258,7 +270,8 @@ Module Module1
         Dim Writer As IO.StreamWriter
         Dim j As Integer
         For i = 0 To List.count - 1
-            ' Opens in append mode, so every run adds another copy of the entries.
+            ' Opens in append mode; a file that already holds the entries is left as it is.
+            If File.ReadAllText(List(i), Text.Encoding.Default).Contains(String.Join(Environment.NewLine, menu)) Then Continue For
             Writer = New IO.StreamWriter(List(i), True, Text.Encoding.Default)
             ' A blank line separates the new entries from the existing file content.
             Writer.WriteLine()

@@ -28,13 +28,6 @@ Public Class Module1Tests
         Return WinPath("setup", "CaldaTro")
     End Function
 
-    Private Sub WaitFor(ByVal file As String)
-        Dim till = DateTime.Now.AddSeconds(10)
-        While Not IO.File.Exists(file) AndAlso DateTime.Now < till
-            Threading.Thread.Sleep(50)
-        End While
-    End Sub
-
     <Fact>
     Public Sub InstallCopiesRegistersAndAddsTheMenu()
         Dim source = AddOnPackage()
@@ -44,15 +37,18 @@ Public Class Module1Tests
         Assert.True(Check_DotNetVersion())
         Assert.True(CopyFolder(source, installPath))
         Assert.True(CopyRegAsm(regAsm, installPath))
-        RunRegAsm(installPath)
+        Assert.True(RunRegAsm(installPath))
         CreateMenu(installPath)
 
         Dim target = Path.Combine(Work, "VISI2016R1/Ger/CaldaTro")
-        WaitFor(Path.Combine(target, "ran.txt"))
         Assert.Equal("part", File.ReadAllText(Path.Combine(target, "Data/part.txt")))
         Assert.Equal("regasm", File.ReadAllText(Path.Combine(target, "Regasm.exe")))
         Assert.Equal("> install.log", File.ReadAllText(Path.Combine(target, "ran.txt")).Trim())
         Assert.Equal({"old", "", "CaldaTro, App.exe"}, File.ReadAllLines(Path.Combine(Work, "VISI2016R1/Ger/ext3d.mnu")))
+
+        ' A Reg.bat that can't be started, as when the elevation is declined, fails the registration.
+        Process.Start("chmod", "-x " & Path.Combine(target, "Reg.bat")).WaitForExit()
+        Assert.False(RunRegAsm(installPath))
     End Sub
 
     <Fact>

@@ -6,13 +6,15 @@ Public Class Form1
 
     Private Sub ButtonFaces_Click(sender As Object, e As EventArgs) Handles ButtonFaces.Click
         Dim colorIndex As Integer = PaletteIndex()
-        If colorIndex <> -1 Then AttachColorFace(colorIndex)
+        If colorIndex <> -1 AndAlso Not AttachColorFace(colorIndex) Then MessageBox.Show(Failed)
     End Sub
 
     Private Sub ButtonBodies_Click(sender As Object, e As EventArgs) Handles ButtonBodies.Click
         Dim colorIndex As Integer = PaletteIndex()
-        If colorIndex <> -1 Then AttachColorBody(colorIndex)
+        If colorIndex <> -1 AndAlso Not AttachColorBody(colorIndex) Then MessageBox.Show(Failed)
     End Sub
+
+    Private Const Failed As String = "Das Färben ist fehlgeschlagen."
 
     ''' <summary>
     ''' Keeps the colour the boxes show in rgb_color and returns its palette index; -1, after a

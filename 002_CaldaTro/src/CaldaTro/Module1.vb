@@ -66,9 +66,9 @@ Module Module1
     End Function
     ''' <summary>
     ''' Lets the user pick faces and gives each one the index. It then refreshes the attributes of
-    ''' every body that owns a picked face.
+    ''' every body that owns a picked face. Returns False when that fails.
     ''' </summary>
-    Function AttachColorFace(ByVal colorIndex As Integer)
+    Function AttachColorFace(ByVal colorIndex As Integer) As Boolean
 
         ' Dieses Makro veraendert die Farbe der Flaechen
 
@@ -92,7 +92,7 @@ Module Module1
         Dim Face As New VisiCad.VISIFace
         Dim Body As New VisiCad.VISIBody
         Faces = Pick.PickedFaces    ' Flächen der Selektion
-        ' Any exception ends the loops without a message. Faces coloured before it keep the new
+        ' Any exception ends the loops and gives False. Faces coloured before it keep the new
         ' index.
         Try
             ' The list is indexed from 1, so an empty selection skips both loops.
@@ -108,6 +108,7 @@ Module Module1
                 Body.GetAttrib
                 Body.UpdateAttribute
             Next
+            AttachColorFace = True
 
         Catch ex As System.Exception
         End Try
@@ -115,9 +116,9 @@ Module Module1
     End Function
     ''' <summary>
     ''' Lets the user pick bodies and sets the colour on each body's attribute rather than on its
-    ''' faces.
+    ''' faces. Returns False when that fails.
     ''' </summary>
-    Function AttachColorBody(ByVal colorIndex As Integer)
+    Function AttachColorBody(ByVal colorIndex As Integer) As Boolean
 
         ' Dieses Makro veraendert die Farbe der Körper
 
@@ -149,6 +150,7 @@ Module Module1
                 Body.Attribute.ColorIndex = colorIndex
                 Body.UpdateAttribute
             Next
+            AttachColorBody = True
 
         Catch ex As System.Exception
         End Try

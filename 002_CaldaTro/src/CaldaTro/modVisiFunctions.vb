@@ -520,7 +520,9 @@ L0:     ListCount = 0
 
         ' Each coordinate difference is divided by the measured distance to give a unit vector.
         ' For example, from (0,0,0) to (3,4,0) with a distance of 5 the result is (0.6,0.8,0).
+        ' Coinciding points, or a distance that can't be measured, give Nothing.
         Call Distance2Points(Point1, Point2, Distance)
+        If Distance = 0 Then Exit Function
 
         PointPointVector = New VISIVector
 
@@ -590,7 +592,8 @@ L0:     ListCount = 0
         'if it is an arc or circle
         'The center parameter is 0 in the center of the element and goes from -pi to +pi with counterclock wise direction
 
-        ElementToSpline(Element, TempElement)
+        ' An element that can't be converted gives Nothing.
+        If Not ElementToSpline(Element, TempElement) Then Exit Function
 
         BSpline = TempElement.Data
         BSpline.LengthEx(length)
