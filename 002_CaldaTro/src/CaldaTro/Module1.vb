@@ -77,7 +77,7 @@ Module Module1
         Dim i As Integer
 
         Pick.MoreElements = True         ' Minimum-Selection ausschalten
-        Pick.Filter = 1073741824
+        Pick.Filter = SEARCH_FACE
         Pick.Message = "Wähle Fläche(n)"
         ' Ende des Abpruf-Teils
 
@@ -127,7 +127,7 @@ Module Module1
         Dim i As Integer
 
         Pick.MoreElements = True         ' Minimum-Selection ausschalten
-        Pick.Filter = 4096
+        Pick.Filter = SEARCH_SOLID
         Pick.Message = "Wähle Körper"
         ModError = Pick.Pick
         If ModError = 0 Then Pick.ClearSelection

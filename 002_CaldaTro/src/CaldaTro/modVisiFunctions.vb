@@ -104,22 +104,22 @@ Module modVisiFunctions
         Dim Data As New VISIList
 
         With Elements
-            ' Init is called with 6 for element lists, 4 for point lists, 3 for the radius data
-            ' and 7 for body lists throughout this module; keep that pairing when adding lists.
-            .Init(2, 6)
+            ' Init takes the number of items and the list type: LTYPE_ELEM, LTYPE_VPOINT,
+            ' LTYPE_DOUBLE or LTYPE_BODY.
+            .Init(2, LTYPE_ELEM)
             .AddItem(Element1)
             .AddItem(Element2)
         End With
 
         With Data
-            .Init(1, 3)
+            .Init(1, LTYPE_DOUBLE)
             .AddItem(Radius)
         End With
 
         With Geo
-            ' Operation 26 takes the two elements plus a one-entry data list holding the radius.
+            ' The fillet takes the two elements plus a one-entry data list holding the radius.
             ' On success the result list is handed back as it is.
-            .OperationCode = 26
+            .OperationCode = VGEO_FILLET
             .ElementList = Elements
             .DataList = Data
             .Execute()
@@ -149,15 +149,15 @@ Module modVisiFunctions
 
         ' The element list stays empty but is still initialised and assigned; the body travels in
         ' BodyList.
-        Elements.Init(1, 6)
-        Bodys.Init(1, 7)
+        Elements.Init(1, LTYPE_ELEM)
+        Bodys.Init(1, LTYPE_BODY)
         Bodys.AddItem(Body)
 
         With Geo
             ' The minimum corner is result item 1 and the maximum is item 2, both measured in
             ' Workplane. This is a Sub with no status, so on error both points keep the values
             ' passed in.
-            .OperationCode = 109
+            .OperationCode = VGEO_BOUNDINGBOX
             .ElementList = Elements
             .BodyList = Bodys
             .Wpl = Workplane
@@ -189,18 +189,18 @@ Module modVisiFunctions
         Dim Data As New VISIList
 
         With Elements
-            .Init(2, 6)
+            .Init(2, LTYPE_ELEM)
         End With
 
         With Element1
-            ' Type 1 marks Data as a VISIPoint; operation 57 measures between the two point
+            ' DB_POINT marks Data as a VISIPoint; VGEO_DISTPP measures between the two point
             ' elements and returns the value in DblResult.
-            .Type = 1
+            .Type = DB_POINT
             .Data = Point1
         End With
 
         With Element2
-            .Type = 1
+            .Type = DB_POINT
             .Data = Point2
         End With
 
@@ -211,7 +211,7 @@ Module modVisiFunctions
 
         With Geo
             .ElementList = Elements
-            .OperationCode = 57
+            .OperationCode = VGEO_DISTPP
             .Execute()
 
             ' On failure Distance keeps its incoming value and the result is False.
@@ -242,17 +242,17 @@ Module modVisiFunctions
         Dim Data As New VISIList
 
         With Elements
-            .Init(2, 6)
+            .Init(2, LTYPE_ELEM)
         End With
 
         With Element1
-            ' Type 2 marks Data as a VISISegment, and the operation here is 67, not 57.
-            .Type = 2
+            ' DB_SEGMENT marks Data as a VISISegment, and the operation here is VGEO_DISTSS.
+            .Type = DB_SEGMENT
             .Data = Segment1
         End With
 
         With Element2
-            .Type = 2
+            .Type = DB_SEGMENT
             .Data = Segment2
         End With
 
@@ -263,7 +263,7 @@ Module modVisiFunctions
 
         With Geo
             .ElementList = Elements
-            .OperationCode = 67
+            .OperationCode = VGEO_DISTSS
             .Execute()
 
             If .LastError = 0 Then
@@ -300,7 +300,7 @@ Module modVisiFunctions
 
         'Transform Segment to Error WPL:
         With Element
-            .Type = 1
+            .Type = DB_POINT
             .Data = Point2
             .WorkMatrix = Imtx
             .ApplyMatrix()
@@ -448,8 +448,8 @@ L0:     ListCount = 0
 
 
         Element = Elements.Item(1)
-        ' Only the first item is read; for types 4 and 5 its Data supplies Radius and Center.
-        If (Element.Type = 5) Or (Element.Type = 4) Then
+        ' Only the first item is read; for an arc or circle its Data supplies Radius and Center.
+        If (Element.Type = DB_ARC) Or (Element.Type = DB_CIRCLE) Then
             Radius = Element.Data.Radius
             MinRadiusCentre = Element.Data.Center
             ElementsRadius = True
@@ -622,7 +622,7 @@ L0:     ListCount = 0
         Dim Splines As New VISIList
 
         Try
-            Elements.Init(1, 6)
+            Elements.Init(1, LTYPE_ELEM)
             ' The single element is wrapped in a list and only the first converted spline is
             ' returned; any exception yields False.
             Elements.AddItem(Element)
@@ -651,23 +651,24 @@ L0:     ListCount = 0
         Dim i As Short
 
         Try
-            ' Every element must be of type 20, 19, 5, 2 or 4. A single other type makes the whole
-            ' call return False before the conversion runs, and Splines is left as passed in.
+            ' Every element must be a polyline, B-spline, arc, segment or circle. A single other
+            ' type makes the whole call return False before the conversion runs, and Splines is
+            ' left as passed in.
             For i = 1 To Elements.Count
-                If Not ((Elements.Item(i).Type = 20) Or (Elements.Item(i).Type = 19) _
-                   Or (Elements.Item(i).Type = 5) Or (Elements.Item(i).Type = 2) _
-                   Or (Elements.Item(i).Type = 4)) Then Exit Function
+                If Not ((Elements.Item(i).Type = DB_POLYLINE) Or (Elements.Item(i).Type = DB_BSPLINE) _
+                   Or (Elements.Item(i).Type = DB_ARC) Or (Elements.Item(i).Type = DB_SEGMENT) _
+                   Or (Elements.Item(i).Type = DB_CIRCLE)) Then Exit Function
             Next i
 
             With Geo
-                .OperationCode = 118
+                .OperationCode = VGEO_CONVERTTOBSPLINE
                 .ElementList = Elements
                 .Execute()
                 If .LastError = 0 Then
                     ' A new list sized to the result count replaces the caller's Splines
                     ' reference, so the caller sees only the converted items.
                     Splines = New VISIList
-                    Splines.Init(.Result.Count, 6)
+                    Splines.Init(.Result.Count, LTYPE_ELEM)
                     For i = 1 To .Result.Count
                         Splines.AddItem(.Result.Item(i))
                     Next i
@@ -701,16 +702,16 @@ L0:     ListCount = 0
         Dim PointList As New VISIList
 
         Try
-            ElementList.Init(1, 6)
+            ElementList.Init(1, LTYPE_ELEM)
             ElementList.AddItem(Element)
-            PointList.Init(1, 4)
+            PointList.Init(1, LTYPE_VPOINT)
             PointList.AddItem(Point)
 
             With Geo
-                ' Operation 123 takes the single element together with the one point; on success
+                ' The split takes the single element together with the one point; on success
                 ' the pieces come back as ResultList. Errors and exceptions return False and leave
                 ' ResultList as passed in.
-                .OperationCode = 123
+                .OperationCode = VGEO_ELEMENTSPLIT
                 .PointList = PointList
                 .ElementList = ElementList
                 .Execute()
