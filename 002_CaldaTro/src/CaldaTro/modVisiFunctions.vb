@@ -186,7 +186,6 @@ Module modVisiFunctions
         Dim Elements As New VISIList
         Dim Element1 As New VISIElement
         Dim Element2 As New VISIElement
-        Dim Data As New VISIList
 
         With Elements
             .Init(2, LTYPE_ELEM)
@@ -239,7 +238,6 @@ Module modVisiFunctions
         Dim Elements As New VISIList
         Dim Element1 As New VISIElement
         Dim Element2 As New VISIElement
-        Dim Data As New VISIList
 
         With Elements
             .Init(2, LTYPE_ELEM)
