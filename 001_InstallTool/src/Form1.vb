@@ -14,7 +14,6 @@ Public Class Form1
         Dim Install_Path As String
 
         Reg_asm = Nothing
-        Install_Path = Nothing
         Install_Path = TextBox1.Text
         ' Callees get the folder with a backslash appended, so "C:\A" becomes "C:\A\".
         Install_Path = Install_Path & "\"
@@ -90,11 +89,8 @@ Public Class Form1
     ''' Same check and copy as Button1, without the RegAsm copy, registration or menu.
     ''' </summary>
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim Reg_asm As String
         Dim Install_Path As String
 
-        Reg_asm = Nothing
-        Install_Path = Nothing
         Install_Path = TextBox1.Text
         Install_Path = Install_Path & "\"
 

@@ -26,17 +26,15 @@ Module Module1
     ''' <returns>True when the batch file ran and exited with 0; False when it could not be started (the elevation was declined) or failed</returns>
     ''' <remarks></remarks>
     Public Function RunRegAsm(ByVal InstallPath As String) As Boolean
-        Dim regAsmPath As String
         Dim StartInfo As New ProcessStartInfo
         Dim Proc As New Process
-        regAsmPath = InstallPath & "install.log"
         With StartInfo
             .UseShellExecute = True
-            .FileName = (InstallPath & "\Reg.bat")
+            .FileName = InstallPath & "\Reg.bat"
             .WindowStyle = ProcessWindowStyle.Normal
             ' The runas verb only takes effect with UseShellExecute set to True.
             .Verb = "runas"
-            .Arguments = ("> install.log")
+            .Arguments = "> install.log"
         End With
         ' Waits for the batch file to finish.
         Try
@@ -62,9 +60,9 @@ Module Module1
         Dim MaxVer As Integer
         Dim Path As String
         If Environment.Is64BitOperatingSystem Then
-            Path = ("c:\Windows\Microsoft.NET\Framework64\")
+            Path = "c:\Windows\Microsoft.NET\Framework64\"
         Else
-            Path = ("c:\Windows\Microsoft.NET\Framework\")
+            Path = "c:\Windows\Microsoft.NET\Framework\"
         End If
 
         If Not Directory.Exists(Path) Then
@@ -76,7 +74,7 @@ Module Module1
         Dim Folders As String() = IO.Directory.GetFileSystemEntries(Path, "*", IO.SearchOption.AllDirectories)
         For Each Folder In Folders
             FileName = IO.Path.GetFileName(Folder)
-            If String.Compare(("regasm.exe"), FileName, True) = 0 Then
+            If String.Compare("regasm.exe", FileName, True) = 0 Then
                 FileVer = FileVersionInfo.GetVersionInfo(Folder)
                 Versions(0).Add(Folder)
                 ' Only the first character of the file version is stored, so "4.0.30319.x" becomes
@@ -158,8 +156,7 @@ Module Module1
             FileFolder = My.Application.Info.DirectoryPath & "\" & FileFolder
             Return True
         Else
-            ' Nothing in a Boolean function returns False.
-            Return Nothing
+            Return False
         End If
     End Function
     ''' <summary>
@@ -253,7 +250,7 @@ Module Module1
             FileName = IO.Path.GetFileName(Entry)
             ' Only ext3d.mnu files on a path containing \Ger\ and not containing "Rollback" are
             ' kept. Both Contains checks are case-sensitive.
-            If String.Compare(("ext3d.mnu"), FileName, True) = 0 And Entry.Contains("\Ger\") And Not Entry.Contains("Rollback") Then
+            If String.Compare("ext3d.mnu", FileName, True) = 0 And Entry.Contains("\Ger\") And Not Entry.Contains("Rollback") Then
                 List.Add(Entry)
             End If
         Next
@@ -265,8 +262,7 @@ Module Module1
     ''' <param name="menu">Information from the menu.ini</param>
     ''' <remarks></remarks>
     Public Sub AddMenu(ByVal List As Object, ByVal menu() As String)
-        Dim MenuEncoding As New System.Text.ASCIIEncoding()
-        Dim i As Object
+        Dim i As Integer
         Dim Writer As IO.StreamWriter
         Dim j As Integer
         For i = 0 To List.count - 1
