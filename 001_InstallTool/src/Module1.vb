@@ -71,12 +71,12 @@ Module Module1
         End If
         ' Lists files and folders in all subfolders. Matching below is by file name only, ignoring
         ' case.
-        Dim Folders As String() = IO.Directory.GetFileSystemEntries(Path, "*", IO.SearchOption.AllDirectories)
-        For Each Folder In Folders
-            FileName = IO.Path.GetFileName(Folder)
+        Dim Entries As String() = IO.Directory.GetFileSystemEntries(Path, "*", IO.SearchOption.AllDirectories)
+        For Each Entry In Entries
+            FileName = IO.Path.GetFileName(Entry)
             If String.Compare("regasm.exe", FileName, True) = 0 Then
-                FileVer = FileVersionInfo.GetVersionInfo(Folder)
-                Versions(0).Add(Folder)
+                FileVer = FileVersionInfo.GetVersionInfo(Entry)
+                Versions(0).Add(Entry)
                 ' Only the first character of the file version is stored, so "4.0.30319.x" becomes
                 ' "4" and "2.0.50727.x" becomes "2". All 4.x copies tie.
                 Versions(1).Add(FileVer.FileVersion.Chars(0))
@@ -98,26 +98,26 @@ Module Module1
         FileFolder = Nothing
         Name = Nothing
         Dim IniPath As String = Nothing
-        Dim InstallFolder As String = Nothing
+        Dim IniFile As String = Nothing
         Dim j As Integer
         IniPath = My.Application.Info.DirectoryPath
-        InstallFolder = IniPath & "\install.ini"
-        If Not IO.File.Exists(InstallFolder) Then
+        IniFile = IniPath & "\install.ini"
+        If Not IO.File.Exists(IniFile) Then
             MessageBox.Show(My.Resources.LangResource.IniNotFound)
             Return False
         End If
-        Dim x, y As Integer
-        Dim File() As String = IO.File.ReadAllLines(InstallFolder)
-        ' If a key appears on several lines, the last one wins. If it is absent, x stays 0 and the
-        ' first line is parsed.
-        For j = 1 To File.Length
-            If File(j - 1).StartsWith("InstallPath") Then
-                x = j - 1
+        Dim PathLine, NameLine As Integer
+        Dim Lines() As String = IO.File.ReadAllLines(IniFile)
+        ' If a key appears on several lines, the last one wins. If it is absent, its line stays 0
+        ' and the first line is parsed.
+        For j = 1 To Lines.Length
+            If Lines(j - 1).StartsWith("InstallPath") Then
+                PathLine = j - 1
             End If
         Next
-        For j = 1 To File.Length
-            If File(j - 1).StartsWith("InstallName") Then
-                y = j - 1
+        For j = 1 To Lines.Length
+            If Lines(j - 1).StartsWith("InstallName") Then
+                NameLine = j - 1
             End If
         Next
 
@@ -125,8 +125,8 @@ Module Module1
         Dim st, en As Integer
         ' st and en are 1-based positions just after the first and last quote. For
         ' InstallPath="Tools" this gives st=14 and en=20.
-        For i = 1 To File(x).Length
-            If File(x).Chars(i - 1) = """" Then
+        For i = 1 To Lines(PathLine).Length
+            If Lines(PathLine).Chars(i - 1) = """" Then
                 If st = 0 Then
                     st = i + 1
                 Else
@@ -135,11 +135,11 @@ Module Module1
             End If
         Next
         ' Continuing the example, Mid(line, 14, 5) returns "Tools".
-        FileFolder = Mid(File(x), st, en - st - 1)
+        FileFolder = Mid(Lines(PathLine), st, en - st - 1)
         st = 0
         en = 0
-        For i = 1 To File(y).Length
-            If File(y).Chars(i - 1) = """" Then
+        For i = 1 To Lines(NameLine).Length
+            If Lines(NameLine).Chars(i - 1) = """" Then
                 If st = 0 Then
                     st = i + 1
                 Else
@@ -147,7 +147,7 @@ Module Module1
                 End If
             End If
         Next
-        Name = Mid(File(y), st, en - st - 1)
+        Name = Mid(Lines(NameLine), st, en - st - 1)
 
         ' In VB, comparing a string to Nothing also matches the empty string, so an empty value
         ' takes the failure branch.
@@ -243,10 +243,10 @@ Module Module1
         While Not Folder.Last = "\"
             Folder = Left(Folder, Folder.Length - 1)
         End While
-        Dim FoundFolders As String() = IO.Directory.GetFileSystemEntries(Folder, "*", IO.SearchOption.AllDirectories)
+        Dim Entries As String() = IO.Directory.GetFileSystemEntries(Folder, "*", IO.SearchOption.AllDirectories)
         Dim Entry As String
         Dim FileName As String
-        For Each Entry In FoundFolders
+        For Each Entry In Entries
             FileName = IO.Path.GetFileName(Entry)
             ' Only ext3d.mnu files on a path containing \Ger\ and not containing "Rollback" are
             ' kept. Both Contains checks are case-sensitive.
